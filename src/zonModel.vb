@@ -37,7 +37,7 @@ Public Function Zonpositie(ByVal jaar, ByVal zt, ByVal zone, ByVal tijd, ByVal o
     If ra < 0 Then ra = ra + 6.2831854
     dekl = InvSin(sel * Math.Sin(eps))
 
-    sid = 1.59335 + 6.2831854 * (dag / 365.25 - df) + 0.0000003694 * dag
+    sid = 1.759335 + 6.2831854 * (dag / 365.25 - df) + 0.0000003694 * dag
     If sid > 6.2831854 Then sid = sid - 6.2831854
 
     s = (sid + 1.0027379 * (zone - zt + tijd) * 15 * rad) - (wl * rad)
