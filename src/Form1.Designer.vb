@@ -41,7 +41,6 @@ Partial Class Form1
         Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AutoScaleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripComboBox1 = New System.Windows.Forms.ToolStripComboBox
         Me.CompoortToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripComboBox2 = New System.Windows.Forms.ToolStripComboBox
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -263,16 +262,9 @@ Partial Class Form1
         'AutoScaleToolStripMenuItem
         '
         Me.AutoScaleToolStripMenuItem.CheckOnClick = True
-        Me.AutoScaleToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripComboBox1})
         Me.AutoScaleToolStripMenuItem.Name = "AutoScaleToolStripMenuItem"
         Me.AutoScaleToolStripMenuItem.Size = New System.Drawing.Size(122, 22)
         Me.AutoScaleToolStripMenuItem.Text = "AutoScale"
-        '
-        'ToolStripComboBox1
-        '
-        Me.ToolStripComboBox1.Items.AddRange(New Object() {"com1", "com2", "com3", "com4", "com5", "com6", "com7", "com8", "com9", "com10", "com11", "com12", "com13", "com14", "com15"})
-        Me.ToolStripComboBox1.Name = "ToolStripComboBox1"
-        Me.ToolStripComboBox1.Size = New System.Drawing.Size(121, 21)
         '
         'CompoortToolStripMenuItem
         '
@@ -518,7 +510,6 @@ Partial Class Form1
     Friend WithEvents ToolStripComboBox2 As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AutoScaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripComboBox1 As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents Groupbox5 As System.Windows.Forms.GroupBox
     Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog

@@ -50,7 +50,7 @@ Public Class Form1
     ''' Runs on every change of mode, date, position, zone or scaling. In mode 5 each such change
     ''' also drives the motors when the brick is active.
     ''' </summary>
-    Private Sub tekendeGrafiek(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.TextChanged, DateTimePicker1.ValueChanged, TextBox1.TextChanged, TextBox2.TextChanged, TextBox3.TextChanged, AutoScaleToolStripMenuItem.CheckedChanged
+    Private Sub tekendeGrafiek(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.TextChanged, DateTimePicker1.ValueChanged, TextBox1.TextChanged, TextBox2.TextChanged, TextBox3.TextChanged
         ' SelectedIndex is -1 while nothing is chosen, which gives 0, so none of the mode branches
         ' below run.
         plot.uitvoer = ComboBox1.SelectedIndex + 1
@@ -246,14 +246,15 @@ Public Class Form1
     End Sub
 
     Private Sub AutoScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoScaleToolStripMenuItem.Click
-        ' A checked item means fixed axes.
+        ' A checked item means auto scaling.
         If AutoScaleToolStripMenuItem.Checked Then
-            plot.f.AutoX = False
-            plot.f.AutoY = False
-        Else
             plot.f.AutoX = True
             plot.f.AutoY = True
+        Else
+            plot.f.AutoX = False
+            plot.f.AutoY = False
         End If
+        tekendeGrafiek(sender, e)
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
