@@ -257,6 +257,11 @@ Public Class Form1
         tekendeGrafiek(sender, e)
     End Sub
 
+    Private Sub ToolStripComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripComboBox2.SelectedIndexChanged
+        ' The next Connect uses the chosen port; with nothing chosen the designer's COM9 stays.
+        NxtBrick.COMPortName = ToolStripComboBox2.SelectedItem
+    End Sub
+
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
         SaveFileDialog1.InitialDirectory = "c:\"
         SaveFileDialog1.FileName = plot.f.bestandnaam
