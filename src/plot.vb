@@ -96,7 +96,7 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
     'assenrooster
      teker = 0
     Dim label As String
-    Dim joteker As Integer = 0
+    Dim joteker As Double = 0
     Dim jdwaarde As Integer = 0
     'vertical scale
      For jdwaarde = 0 To 5
