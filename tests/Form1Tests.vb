@@ -1,13 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class Form1Tests
-    Implements IDisposable
-
-    Private ReadOnly form As Form1 = TestWindow.Open()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        form.Dispose()
-    End Sub
+    Inherits ShownForm1
 
     ''' <summary>Shows the plot of the given ComboBox1 item for 52 N, 5 E on 21 June 2026.</summary>
     Private Sub ShowPlot(ByVal mode As Integer)

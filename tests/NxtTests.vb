@@ -1,11 +1,5 @@
 Public Class NxtTests
-    Implements IDisposable
-
-    Private ReadOnly form As Form1 = TestWindow.Open()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        form.Dispose()
-    End Sub
+    Inherits ShownForm1
 
     Private Sub Connect()
         form.CheckBox1.Checked = True

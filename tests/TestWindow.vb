@@ -1,13 +1,23 @@
 Imports System.Reflection
 
-''' <summary>Opens Form1 as the program does and reads what the NXT stand-in writes.</summary>
-Friend Module TestWindow
+''' <summary>Each test gets a Form1 shown as the program shows it, disposed after the test.</summary>
+Public MustInherit Class ShownForm1
+    Implements IDisposable
 
-    Friend Function Open() As Form1
-        Dim form As New Form1
+    Protected ReadOnly form As New Form1
+
+    Protected Sub New()
         form.Show()
-        Return form
-    End Function
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        form.Dispose()
+    End Sub
+
+End Class
+
+''' <summary>Drives Form1's controls as a user would and reads what the NXT stand-in writes.</summary>
+Friend Module TestWindow
 
     ''' <summary>Calls a control's protected On... method, as the mouse or keyboard would.</summary>
     Friend Sub Raise(ByVal control As Control, ByVal method As String, ByVal e As EventArgs)
