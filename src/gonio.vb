@@ -20,7 +20,7 @@ Function InvCos(ByVal x)
     If Math.Abs(x) >= 1 Then
         InvCos = 0
     Else
-        InvCos = -Math.Atan(-x / Math.Sqrt(-x * x + 1)) + 2 * Math.Atan(1) + halfpi
+        InvCos = Math.Atan(-x / Math.Sqrt(-x * x + 1)) + 2 * Math.Atan(1)
     End If
 End Function
 Function Graden(ByVal x)

@@ -13,10 +13,11 @@ Public Class SunModelTests
     End Sub
 
     <Fact>
-    Public Sub InvSinGivesZeroFromOneOutward()
+    Public Sub InvSinAndInvCosGiveArcsAndZeroFromOneOutward()
         Assert.Equal(0.0, CDbl(gonio.InvSin(1)))
         Assert.Equal(0.0, CDbl(gonio.InvSin(-1.5)))
         Assert.Equal(Math.Asin(0.5), CDbl(gonio.InvSin(0.5)), 6)
+        Assert.Equal(Math.Acos(0.5), CDbl(gonio.InvCos(0.5)), 6)
     End Sub
 
 End Class
