@@ -123,8 +123,8 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
         teker += nb / 6
     Next
 
-    ' Skips the data when the x range is zero or negative, which would otherwise divide by zero.
-    If (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) > 0 Then
+    ' Skips the data when the x or y range is zero or negative, which would otherwise divide by zero.
+    If (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) > 0 And (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) > 0 Then
         dwaarde = nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom))
         csecaantal = (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) / ((a.N))
         ' Reads N + 1 rows.
@@ -151,7 +151,8 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
             If a.aType = 2 Then
                 myPen.Color = Color.Yellow
                 mybrush.Color = Color.Blue
-                nbasis = Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (oudy - a.XYZmin(a.ykolom)))
+                ' Bars stand on the line of value 0, or on the nearest edge when 0 is off the axis.
+                nbasis = nh + nleft - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (Math.Min(Math.Max(0, a.XYZmin(a.ykolom)), a.XYZmax(a.ykolom)) - a.XYZmin(a.ykolom)))
                 paper.DrawLine(myPen, nwaarde, nbasis, nwaarde, teker)
             End If
             If a.aType = 3 Then
@@ -177,9 +178,14 @@ End Sub
 Public Sub DrawPunt(ByVal pic As PictureBox, ByVal a As aPlotRec, ByRef x As Double, _
   ByRef y As Double, ByRef sx As Double, ByRef dx As Double, ByRef t As Double)
     myPen.Color = Color.Yellow
+    ' Like tekengrafiek, draws nothing when the x or y range is zero or negative.
+    If Not ((a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) > 0 And (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) > 0) Then Exit Sub
     Dim nwaarde, ntop, teker, oudteker As Integer
-    nwaarde = Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (x - a.XYZmin(a.xkolom)))
-    teker = pic.Height - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (y - a.XYZmin(a.ykolom)))
+    ' The same plot area as tekengrafiek: 80% of the box, centred.
+    ntop = (pic.Width - nb) / 2
+    Dim nleft As Integer = (pic.Height - nh) / 2
+    nwaarde = ntop + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (x - a.XYZmin(a.xkolom)))
+    teker = nh + nleft - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (y - a.XYZmin(a.ykolom)))
 
     If a.aType = 1 Then
         ntop = pic.Left + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (oudx - a.XYZmin(a.xkolom)))
