@@ -16,6 +16,9 @@ Public Class Form1
     Const TurnDegrees As Integer = 1
     Dim LegoActive As Boolean = False
     Dim LegoStop As Boolean = False
+    ' Motor counts that mode 5 last turned motors A and B to, from where they stood at the start.
+    Dim PositieA As Integer = 0
+    Dim PositieB As Integer = 0
 
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -217,13 +220,20 @@ Public Class Form1
             If LegoActive Then
                 ' Motor A count falls linearly with sun height: 0° gives 5000, 45° gives 2500 and
                 ' 90° gives 0. Because of the clamp above, the count is never more than 5000.
-                NxtMotorA.Turn(-Speed, Math.Round(5000 - (ut * 5000 / 90)))
-                If azi > 0 Then
-                    ' 180° of azimuth maps to 30250 motor degrees, so 90° gives 15125. The sign of
-                    ' the speed sets the direction and the count is always made positive.
-                    NxtMotorB.Turn(-Speed, Math.Abs(Math.Round(azi * 30250 / 180)))
-                Else
-                    NxtMotorB.Turn(Speed, Math.Abs(Math.Round(azi * 30250 / 180)))
+                ' Each motor turns only the difference from its last count; a count of 0 would run
+                ' it until Brake, so an unchanged count turns nothing.
+                Dim stapA As Integer = Math.Round(5000 - (ut * 5000 / 90)) - PositieA
+                PositieA += stapA
+                If stapA > 0 Then NxtMotorA.Turn(-Speed, stapA)
+                If stapA < 0 Then NxtMotorA.Turn(Speed, -stapA)
+                ' 180° of azimuth maps to 30250 motor degrees, so 90° gives 15125.
+                Dim stapB As Integer = Math.Round(azi * 30250 / 180) - PositieB
+                PositieB += stapB
+                If stapB > 0 Then
+                    ' The sign of the speed sets the direction and the count is always made positive.
+                    NxtMotorB.Turn(-Speed, Math.Abs(stapB))
+                ElseIf stapB < 0 Then
+                    NxtMotorB.Turn(Speed, Math.Abs(stapB))
                 End If
             End If
         End If

@@ -53,7 +53,21 @@ Public Class NxtTests
         Assert.Equal("Hoogte: " & Math.Round(height) & "  Azimuth:  " & Math.Round(sun.a), form.Label1.Text)
         Assert.Equal({"NXT PortA: Turn -75 " & Math.Round(5000 - height * 5000 / 90),
                       "NXT PortB: Turn " & If(sun.a > 0, -75, 75) & " " & Math.Abs(Math.Round(sun.a * 30250 / 180))}, lines)
+        ' Later changes turn only the difference: after 0 N and back to 52 N the motors stand at the
+        ' sun's counts, and a replot with the sun unchanged turns nothing.
+        lines = lines.Concat(TestWindow.ConsoleLines(Sub() form.TextBox1.Text = "0")) _
+            .Concat(TestWindow.ConsoleLines(Sub() form.TextBox1.Text = "52")).ToArray()
+        sun = zonModel.Zonpositie(zonModel.jaar, zonModel.zt, zonModel.zone, zonModel.td, zonModel.ol, zonModel.nbr, zonModel.dagnr)
+        Assert.Equal(CInt(Math.Round(5000 - Math.Max(sun.h, 0) * 5000 / 90)), Turned(lines, "PortA"))
+        Assert.Equal(CInt(Math.Round(sun.a * 30250 / 180)), Turned(lines, "PortB"))
+        Assert.Empty(TestWindow.ConsoleLines(AddressOf form.AutoScaleToolStripMenuItem.PerformClick))
     End Sub
+
+    ''' <summary>Adds up the counts that a port turned, those at a negative speed as positive.</summary>
+    Private Shared Function Turned(ByVal lines As String(), ByVal port As String) As Integer
+        Return lines.Where(Function(l) l.StartsWith("NXT " & port & ": Turn ")) _
+            .Sum(Function(l) -Math.Sign(CInt(l.Split(" "c)(3))) * CInt(l.Split(" "c)(4)))
+    End Function
 
     <Fact>
     Public Sub PublicMotorCallsReachMotorsAAndC()
