@@ -281,26 +281,26 @@ Public Class Form1
         plot.f.bestandnaam = SaveFileDialog1.FileName
         ' FileMode.Create overwrites an existing file of the same name.
         Dim fs As New FileStream(plot.f.bestandnaam, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
-        Dim writer As New StreamWriter(fs)
-        If plot.uitvoer > 0 Then
-            writer.WriteLine(Label2.Text)
-            Dim i As Integer
-            Dim a As Integer
+        Using writer As New StreamWriter(fs)
+            If plot.uitvoer > 0 Then
+                writer.WriteLine(Label2.Text)
+                Dim i As Integer
+                Dim a As Integer
 
-            For i = 0 To plot.f.N
-                ' The line break comes before each row, so the title sits alone on the first line.
-                ' Every value, including the last one, is followed by ";", e.g. "0;x;y;".
-                writer.WriteLine()
-                For a = 0 To plot.f.akolom
-                    ' Numbers are written in the current culture, so the decimal mark may be a
-                    ' comma. The ";" separator keeps the columns apart in that case.
-                    writer.Write(plot.f.XYZ(i, a))
-                    writer.Write(";")
+                For i = 0 To plot.f.N
+                    ' The line break comes before each row, so the title sits alone on the first line.
+                    ' Every value, including the last one, is followed by ";", e.g. "0;x;y;".
+                    writer.WriteLine()
+                    For a = 0 To plot.f.akolom
+                        ' Numbers are written in the current culture, so the decimal mark may be a
+                        ' comma. The ";" separator keeps the columns apart in that case.
+                        writer.Write(plot.f.XYZ(i, a))
+                        writer.Write(";")
 
-                Next a
-            Next i
-            writer.Close()
-        End If
+                    Next a
+                Next i
+            End If
+        End Using
     End Sub
 
     Public Sub GoAzimuth(Optional ByVal degrees As Integer = 0)
