@@ -220,8 +220,9 @@ Public Class Form1
             If LegoActive Then
                 ' Motor A count falls linearly with sun height: 0° gives 5000, 45° gives 2500 and
                 ' 90° gives 0. Because of the clamp above, the count is never more than 5000.
-                ' Each motor turns only the difference from its last count; a count of 0 would run
-                ' it until Brake, so an unchanged count turns nothing.
+                ' Each motor turns only the difference from its last count. The sign of the speed
+                ' sets the direction and the count is always made positive. A count of 0 would run
+                ' the motor until Brake, so an unchanged count turns nothing.
                 Dim stapA As Integer = Math.Round(5000 - (ut * 5000 / 90)) - PositieA
                 PositieA += stapA
                 If stapA > 0 Then NxtMotorA.Turn(-Speed, stapA)
@@ -229,12 +230,8 @@ Public Class Form1
                 ' 180° of azimuth maps to 30250 motor degrees, so 90° gives 15125.
                 Dim stapB As Integer = Math.Round(azi * 30250 / 180) - PositieB
                 PositieB += stapB
-                If stapB > 0 Then
-                    ' The sign of the speed sets the direction and the count is always made positive.
-                    NxtMotorB.Turn(-Speed, Math.Abs(stapB))
-                ElseIf stapB < 0 Then
-                    NxtMotorB.Turn(Speed, Math.Abs(stapB))
-                End If
+                If stapB > 0 Then NxtMotorB.Turn(-Speed, stapB)
+                If stapB < 0 Then NxtMotorB.Turn(Speed, -stapB)
             End If
         End If
     End Sub
