@@ -74,7 +74,6 @@ Public Class Form1
         Dim azi As Single
         Dim h As Single
         Dim i As Integer
-        Dim p As zonModel.Posrecord
         Dim jaardag As Single
         Const Noordelijke_Breedte As Integer = 52
         Const Oosterlengte As Integer = 5
@@ -360,8 +359,8 @@ Public Class Form1
 
     '' acties voor taak demenstratie en subs voor onderdelen daarvoor
     Private Sub Move_Demo()
-        NxtMotorA.Turn(-75, 3000)
-        NxtMotorB.Turn(-75, 605)
+        NxtMotorA.Turn(-Speed, 3000)
+        NxtMotorB.Turn(-Speed, 605)
         NxtMotorB.Turn(Speed, 3000)
         NxtMotorA.Turn(Speed, 605)
     End Sub
@@ -373,7 +372,7 @@ Public Class Form1
     Private Sub Button1_MouseDown1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseDown
         ' Turning 0 degrees is paired with Brake on MouseUp, so the motor runs while the button is
         ' held down.
-        NxtMotorA.Turn(-75, 0)
+        NxtMotorA.Turn(-Speed, 0)
     End Sub
 
     Private Sub Button1_MouseUp1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseUp
@@ -389,7 +388,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button6.MouseDown
-        NxtMotorB.Turn(-75, 0)
+        NxtMotorB.Turn(-Speed, 0)
     End Sub
 
     Private Sub Button6_MouseUp1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button6.MouseUp
