@@ -24,7 +24,7 @@ Public Function Zonpositie(ByVal jaar, ByVal zt, ByVal zone, ByVal tijd, ByVal o
     If df = 4 * schrikjaar Then dag = dag - 1
     If df < 0 And Not df = 4 * schrikjaar Then dag = dag - 1
 
-    theta = 6.2831854 * dag / 365.25
+    theta = twopi * dag / 365.25
     g = -0.031271 - 0.000000453963 * dag + theta
     el = 4.900968 + 0.00000036747 * dag + (0.033434 - 0.0000000023 * dag) * Math.Sin(g)
     el = el + 0.000349 * Math.Sin(2 * g) + theta
@@ -34,14 +34,14 @@ Public Function Zonpositie(ByVal jaar, ByVal zt, ByVal zone, ByVal tijd, ByVal o
 
     ra = Math.Atan(sel * Math.Cos(eps) / Math.Cos(el))
     ' Atan returns values from -pi/2 to pi/2, so negative results are moved up by one full turn.
-    If ra < 0 Then ra = ra + 6.2831854
+    If ra < 0 Then ra = ra + twopi
     dekl = InvSin(sel * Math.Sin(eps))
 
-    sid = 1.759335 + 6.2831854 * (dag / 365.25 - df) + 0.0000003694 * dag
-    If sid > 6.2831854 Then sid = sid - 6.2831854
+    sid = 1.759335 + twopi * (dag / 365.25 - df) + 0.0000003694 * dag
+    If sid > twopi Then sid = sid - twopi
 
     s = (sid + 1.0027379 * (zone - zt + tijd) * 15 * rad) - (wl * rad)
-    If s >= 6.2831854 Then s = s - 6.2831854
+    If s >= twopi Then s = s - twopi
     uh = ra - s
     phi = nb * rad
 
