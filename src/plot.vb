@@ -79,15 +79,15 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
     nb = 0.8 * pic.Width
     nh = 0.8 * pic.Height
 
-    Dim ntop As Integer = (pic.Width - nb) / 2
-    Dim nleft As Integer = (pic.Height - nh) / 2
+    Dim nleft As Integer = (pic.Width - nb) / 2
+    Dim ntop As Integer = (pic.Height - nh) / 2
     mybrush.Color = Color.Black
     myPen.Color = Color.DarkGreen
-    paper.FillRectangle(mybrush, ntop, nleft, nb, nh)
+    paper.FillRectangle(mybrush, nleft, ntop, nb, nh)
 
     ' The first line segment starts from this corner of the plot area.
-    oudx = ntop
-    oudy = nleft
+    oudx = nleft
+    oudy = ntop
 
     mybrush.Color = Color.Blue
     myPen.Color = Color.DarkGreen
@@ -102,9 +102,9 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
      For jdwaarde = 0 To 5
         If jdwaarde <= 5 Then
             label = Format(a.XYZmax(a.ykolom) + joteker, "0.0")
-            paper.DrawString(label, myfont, mybrush, 5, nleft + teker)
+            paper.DrawString(label, myfont, mybrush, 5, ntop + teker)
         End If
-        paper.DrawLine(myPen, ntop, nleft + teker, nb + ntop, nleft + teker)
+        paper.DrawLine(myPen, nleft, ntop + teker, nb + nleft, ntop + teker)
         joteker += (a.XYZmin(a.ykolom) - a.XYZmax(a.ykolom)) / 5
         teker += nh / 5
     Next
@@ -117,8 +117,8 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
      ' up to 60.
      For jdwaarde = 0 To 6
         label = Format(a.XYZmin(a.xkolom) - joteker, "0")
-        paper.DrawString(label, myfont, mybrush, ntop + teker, nh + 30)
-        paper.DrawLine(myPen, ntop + teker, nleft, ntop + teker, nh + nleft)
+        paper.DrawString(label, myfont, mybrush, nleft + teker, nh + 30)
+        paper.DrawLine(myPen, nleft + teker, ntop, nleft + teker, nh + ntop)
         joteker += (a.XYZmin(a.xkolom) - a.XYZmax(a.xkolom)) / 6
         teker += nb / 6
     Next
@@ -136,10 +136,10 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
             dwaarde = a.XYZ(jdwaarde, a.ykolom)
             If dwaarde < a.XYZmin(a.ykolom) Then dwaarde = a.XYZmin(a.ykolom)
             If dwaarde > a.XYZmax(a.ykolom) Then dwaarde = a.XYZmax(a.ykolom)
-            nwaarde = ntop + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (dwaarde2 - a.XYZmin(a.xkolom)))
+            nwaarde = nleft + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (dwaarde2 - a.XYZmin(a.xkolom)))
             ' Screen y grows downward, so the maximum maps to the top edge and the minimum to the
             ' bottom.
-            teker = nh + nleft - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (dwaarde - a.XYZmin(a.ykolom)))
+            teker = nh + ntop - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (dwaarde - a.XYZmin(a.ykolom)))
 
             If a.aType = 0 Then
                 myPen.Color = Color.Gold
@@ -152,7 +152,7 @@ Public Sub tekengrafiek(ByVal pic As PictureBox, ByRef a As aPlotRec)
                 myPen.Color = Color.Yellow
                 mybrush.Color = Color.Blue
                 ' Bars stand on the line of value 0, or on the nearest edge when 0 is off the axis.
-                nbasis = nh + nleft - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (Math.Min(Math.Max(0, a.XYZmin(a.ykolom)), a.XYZmax(a.ykolom)) - a.XYZmin(a.ykolom)))
+                nbasis = nh + ntop - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (Math.Min(Math.Max(0, a.XYZmin(a.ykolom)), a.XYZmax(a.ykolom)) - a.XYZmin(a.ykolom)))
                 paper.DrawLine(myPen, nwaarde, nbasis, nwaarde, teker)
             End If
             If a.aType = 3 Then
@@ -180,15 +180,15 @@ Public Sub DrawPunt(ByVal pic As PictureBox, ByVal a As aPlotRec, ByRef x As Dou
     myPen.Color = Color.Yellow
     ' Like tekengrafiek, draws nothing when the x or y range is zero or negative.
     If Not ((a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) > 0 And (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) > 0) Then Exit Sub
-    Dim nwaarde, ntop, teker, oudteker As Integer
+    Dim nwaarde, nleft, teker, oudteker As Integer
     ' The same plot area as tekengrafiek: 80% of the box, centred.
-    ntop = (pic.Width - nb) / 2
-    Dim nleft As Integer = (pic.Height - nh) / 2
-    nwaarde = ntop + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (x - a.XYZmin(a.xkolom)))
-    teker = nh + nleft - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (y - a.XYZmin(a.ykolom)))
+    nleft = (pic.Width - nb) / 2
+    Dim ntop As Integer = (pic.Height - nh) / 2
+    nwaarde = nleft + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (x - a.XYZmin(a.xkolom)))
+    teker = nh + ntop - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (y - a.XYZmin(a.ykolom)))
 
     If a.aType = 1 Then
-        ntop = pic.Left + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (oudx - a.XYZmin(a.xkolom)))
+        nleft = pic.Left + Math.Round(nb / (a.XYZmax(a.xkolom) - a.XYZmin(a.xkolom)) * (oudx - a.XYZmin(a.xkolom)))
         oudteker = pic.Height - Math.Round(nh / (a.XYZmax(a.ykolom) - a.XYZmin(a.ykolom)) * (oudy - a.XYZmin(a.ykolom)))
         Dim stersterkte As Integer = pic.Height
     End If
