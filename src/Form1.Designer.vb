@@ -37,9 +37,9 @@ Partial Class Form1
         Me.Label6 = New System.Windows.Forms.Label
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
-        Me.Menu1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.BestandToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ExportDataToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ConfigToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AutoScaleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CompoortToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripComboBox2 = New System.Windows.Forms.ToolStripComboBox
@@ -231,7 +231,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Menu1ToolStripMenuItem, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BestandToolStripMenuItem, Me.ConfigToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
@@ -239,25 +239,25 @@ Partial Class Form1
         Me.MenuStrip1.TabIndex = 19
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'Menu1ToolStripMenuItem
+        'BestandToolStripMenuItem
         '
-        Me.Menu1ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem})
-        Me.Menu1ToolStripMenuItem.Name = "Menu1ToolStripMenuItem"
-        Me.Menu1ToolStripMenuItem.Size = New System.Drawing.Size(58, 20)
-        Me.Menu1ToolStripMenuItem.Text = "Bestand"
+        Me.BestandToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExportDataToolStripMenuItem})
+        Me.BestandToolStripMenuItem.Name = "BestandToolStripMenuItem"
+        Me.BestandToolStripMenuItem.Size = New System.Drawing.Size(58, 20)
+        Me.BestandToolStripMenuItem.Text = "Bestand"
         '
-        'OpenToolStripMenuItem
+        'ExportDataToolStripMenuItem
         '
-        Me.OpenToolStripMenuItem.Name = "OpenToolStripMenuItem"
-        Me.OpenToolStripMenuItem.Size = New System.Drawing.Size(131, 22)
-        Me.OpenToolStripMenuItem.Text = "Export data"
+        Me.ExportDataToolStripMenuItem.Name = "ExportDataToolStripMenuItem"
+        Me.ExportDataToolStripMenuItem.Size = New System.Drawing.Size(131, 22)
+        Me.ExportDataToolStripMenuItem.Text = "Export data"
         '
-        'HelpToolStripMenuItem
+        'ConfigToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AutoScaleToolStripMenuItem, Me.CompoortToolStripMenuItem, Me.AboutToolStripMenuItem})
-        Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
-        Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(50, 20)
-        Me.HelpToolStripMenuItem.Text = "Config"
+        Me.ConfigToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AutoScaleToolStripMenuItem, Me.CompoortToolStripMenuItem, Me.AboutToolStripMenuItem})
+        Me.ConfigToolStripMenuItem.Name = "ConfigToolStripMenuItem"
+        Me.ConfigToolStripMenuItem.Size = New System.Drawing.Size(50, 20)
+        Me.ConfigToolStripMenuItem.Text = "Config"
         '
         'AutoScaleToolStripMenuItem
         '
@@ -501,8 +501,8 @@ Partial Class Form1
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents Menu1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BestandToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
@@ -511,7 +511,7 @@ Partial Class Form1
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AutoScaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Groupbox5 As System.Windows.Forms.GroupBox
-    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents NxtBrick As Bram.Lego.NxtBrick
     Friend WithEvents NxtMotorA As Bram.Lego.NxtMotor

@@ -268,7 +268,7 @@ Public Class Form1
         NxtBrick.COMPortName = ToolStripComboBox2.SelectedItem
     End Sub
 
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+    Private Sub ExportDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportDataToolStripMenuItem.Click
         SaveFileDialog1.InitialDirectory = "c:\"
         SaveFileDialog1.FileName = plot.f.bestandnaam
         SaveFileDialog1.Filter = "CSV|*.csv|tekst|*.txt"
